@@ -33,7 +33,7 @@ namespace ResultDEMO
 		/// <summary>
 		/// A fresh proxy per page instance, so each request makes its own remote call.
 		/// </summary>
-		private ResultDEMO.NORVIRO.OBMENO_WebService WS;
+		private LauncherDEMO.NORVIRO.OBMENO_WebService WS;
 		
 		/// <summary>
 		/// Weak references only, so tracking page instances never keeps them from being collected.
@@ -43,7 +43,7 @@ namespace ResultDEMO
 		{
 			this.Load += new System.EventHandler(Page_Load);
 			__ENCAddToList(this);
-			WS = new ResultDEMO.NORVIRO.OBMENO_WebService();
+			WS = new LauncherDEMO.NORVIRO.OBMENO_WebService();
 		}
 
         [System.Diagnostics.DebuggerNonUserCode()]

@@ -100,11 +100,10 @@ Namespace My
         End Property
 
         ''' <summary>
-        ''' MyGroupCollection makes the compiler add one property per SoapHttpClientProtocol
-        ''' subclass, built with Create__Instance__ and cleared with Dispose__Instance__.
+        ''' Holds one property per web service proxy, written out below, built with
+        ''' Create__Instance__ and cleared with Dispose__Instance__.
         ''' </summary>
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)> _
-         <Global.Microsoft.VisualBasic.MyGroupCollection("System.Web.Services.Protocols.SoapHttpClientProtocol", "Create__Instance__", "Dispose__Instance__", "")> _
          <Global.System.Runtime.CompilerServices.CompilerGenerated()> _
          Friend NotInheritable Class MyWebServices
 

@@ -97,15 +97,15 @@ namespace ResultDEMO.My
         {
             #region "MyWebServices.OBMENO_WebService"
 
-            public ResultDEMO.NORVIRO.OBMENO_WebService m_OBMENO_WebService;
+            public LauncherDEMO.NORVIRO.OBMENO_WebService m_OBMENO_WebService;
 
-            public ResultDEMO.NORVIRO.OBMENO_WebService OBMENO_WebService
+            public LauncherDEMO.NORVIRO.OBMENO_WebService OBMENO_WebService
             {
                 [DebuggerNonUserCode()]
                 get
                 {
                     // The client proxy is built on first read and reused from then on.
-                    this.m_OBMENO_WebService = Create__Instance__<ResultDEMO.NORVIRO.OBMENO_WebService>(this.m_OBMENO_WebService);
+                    this.m_OBMENO_WebService = Create__Instance__<LauncherDEMO.NORVIRO.OBMENO_WebService>(this.m_OBMENO_WebService);
                     return this.m_OBMENO_WebService;
                 }
                 [DebuggerNonUserCode()]
