@@ -55,12 +55,12 @@ namespace PaymentService
             }
         }
 
-        /// <summary>One request: its input elements by name, and the output elements in answer order.</summary>
+        /// <summary>One request: its input elements and its outputs, by name.</summary>
         class Call
         {
             public string TerminalNum, BaseUrl;
             public Dictionary<string, string> Input;
-            public List<XElement> Output = new List<XElement>();
+            public Dictionary<string, object> Output = new Dictionary<string, object>();
 
             public string In(string name)
             {
@@ -68,7 +68,7 @@ namespace PaymentService
                 return Input.TryGetValue(name, out value) ? value : "";
             }
 
-            public void Out(string name, object value) { Output.Add(new XElement(name, value)); }
+            public void Out(string name, object value) { Output[name] = value; }
 
             /// <summary>The transaction of this call's terminal under the ID element given, or null.</summary>
             public Transaction Find(string idElement)
@@ -124,6 +124,24 @@ namespace PaymentService
             action(t);
             return Success;
         }
+
+        /// <summary>
+        /// The ByRef parameters of each operation that has any, in the clients' order. The answer holds
+        /// each of them: the value the operation gave, else the value the request sent.
+        /// </summary>
+        static readonly Dictionary<string, string[]> ByRef = new Dictionary<string, string[]>
+        {
+            { "OBMENO_CC_Transaction", new[] { "Answer", "MerchantNote", "ClientNote" } },
+            { "OBMENO_GetTransactionResults", new[] { "Answer", "MerchantNote", "ClientNote" } },
+            { "OBMENO_GetMultiTransactionResults", new[] { "Answer" } },
+            { "OBMENO_GetTransactionID", new[] { "TransactionID" } },
+            { "OBMENO_GetErrorDescription", new[] { "ErrorDesc" } },
+            { "OBMENO_GetTerminalInfo", new[] { "Terminal_Name", "Terminal_Email" } },
+            { "OBMENO_TokenHandler", new[] { "TokenSTR" } },
+            { "OBMENO_Redirect_GetTransID", new[] { "TransSUM", "TransID" } },
+            { "OBMENO_Redirect_GetTransResult", new[] { "TransResult" } },
+            { "OBMENO_GetTerminalDB", new[] { "DownloadLink" } },
+        };
 
         static readonly Dictionary<string, Func<Call, int>> Operations = new Dictionary<string, Func<Call, int>>
         {
@@ -265,12 +283,14 @@ namespace PaymentService
             XElement answer;
             Func<Call, int> handler;
             Terminal terminal;
+            string[] byRef;
             if (Operations.TryGetValue(name, out handler))
             {
                 int code = terminals.TryGetValue(call.TerminalNum, out terminal) && terminal.Password == password ? handler(call) : BadTerminal;
-                if (code != Success) call.Output.Clear();
+                if (!ByRef.TryGetValue(name, out byRef)) byRef = new string[0];
                 answer = new XElement(ns + (name + "Response"), new XElement(ns + (name + "Result"), code),
-                    call.Output.Select(e => new XElement(ns + e.Name.LocalName, e.Value)));
+                    byRef.Where(p => call.Output.ContainsKey(p) || call.Input.ContainsKey(p))
+                        .Select(p => new XElement(ns + p, call.Output.ContainsKey(p) ? call.Output[p] : call.Input[p])));
             }
             else
             {

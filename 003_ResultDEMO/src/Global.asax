@@ -1,0 +1,1 @@
+<%@ Application Language="C#" Inherits="ResultDEMO.Global_asax" %>
