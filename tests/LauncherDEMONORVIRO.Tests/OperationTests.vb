@@ -25,6 +25,12 @@ Public Class OperationTests
         Return {Answer, MerchantNote, ClientNote}
     End Function
 
+    Private Function MultiResults(ID As String) As String
+        Dim Answer As String = ""
+        Assert.Equal(0, WS.OBMENO_GetMultiTransactionResults(Terminal, Password, ID, Answer))
+        Return Answer
+    End Function
+
     Private Function PutRequest(ID As String, Sum As Double, Ref As String) As Integer
         Return WS.OBMENO_PutTransactionRequest(Terminal, Password, ID, "4580000000000000", "1230", Sum, 0, "0000", "123", "", "1", "ILS", 1, "", 0, 0, 0, Ref, 0, "", "", "")
     End Function
@@ -71,7 +77,7 @@ Public Class OperationTests
     End Sub
 
     <Fact>
-    Public Sub UnknownTransaction_IsRefusedByEveryOperationThatNamesOne()
+    Public Sub UnknownTransaction_IsRefused()
         Dim Answer As String = "", Note As String = ""
         Assert.Equal(2, WS.OBMENO_GetTransactionResults(Terminal, Password, "no-such-id", Answer, Note, Note))
         Assert.Equal(2, WS.OBMENO_Transmit(Terminal, Password, "no-such-id"))
@@ -91,9 +97,7 @@ Public Class OperationTests
     Public Sub PutMultiTransactionRequest_GivesALinePerRequestInGetMultiTransactionResults()
         Dim ID As String = NewTransactionID()
         Assert.Equal(0, WS.OBMENO_PutMultiTransactionRequest(Terminal, Password, ID, "first request" & vbCrLf & "second request"))
-        Dim Answer As String = ""
-        Assert.Equal(0, WS.OBMENO_GetMultiTransactionResults(Terminal, Password, ID, Answer))
-        Assert.Equal("first request" & vbTab & "Unpaid" & vbLf & "second request" & vbTab & "Unpaid", Answer)
+        Assert.Equal("first request" & vbTab & "Unpaid" & vbLf & "second request" & vbTab & "Unpaid", MultiResults(ID))
     End Sub
 
     <Fact>
@@ -107,9 +111,7 @@ Public Class OperationTests
         End Using
         Assert.Equal(5, WS.OBMENO_PutMultiTransactionRequestZIP(Terminal, Password, ID, {1, 2, 3}))
         Assert.Equal(0, WS.OBMENO_PutMultiTransactionRequestZIP(Terminal, Password, ID, Buffer.ToArray()))
-        Dim Answer As String = ""
-        Assert.Equal(0, WS.OBMENO_GetMultiTransactionResults(Terminal, Password, ID, Answer))
-        Assert.Equal("zipped one" & vbTab & "Unpaid" & vbLf & "zipped two" & vbTab & "Unpaid", Answer)
+        Assert.Equal("zipped one" & vbTab & "Unpaid" & vbLf & "zipped two" & vbTab & "Unpaid", MultiResults(ID))
     End Sub
 
     <Fact>
