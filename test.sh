@@ -8,7 +8,7 @@ dotnet build BackEnd.sln
 trap 'kill $!' EXIT
 for url in http://127.0.0.1:8081/Default.aspx http://127.0.0.1:8082/Default.aspx http://127.0.0.1:8083/; do
     for try in $(seq 120); do
-        [ "$(curl -s -o /dev/null -m 60 -w '%{http_code}' "$url")" != 000 ] && break
+        case "$(curl -s -o /dev/null -m 60 -w '%{http_code}' "$url")" in 000|502) ;; *) break ;; esac
         sleep 1
     done
 done

@@ -6,6 +6,7 @@ namespace ResultDEMO.My
     using System.Collections.Generic;
     using System.ComponentModel;
     using System.Diagnostics;
+    using System.Linq;
     using System.Runtime.CompilerServices;
     using System.Xml.Linq;
 
@@ -200,6 +201,25 @@ namespace ResultDEMO.My
             }
 
             return e;
+        }
+
+        /// <summary>
+        /// A sequence is processed lazily, one item at a time, through the closure below.
+        /// </summary>
+        [EditorBrowsable(EditorBrowsableState.Never)]
+        public static System.Collections.IEnumerable RemoveNamespaceAttributes(string[] inScopePrefixes, XNamespace[] inScopeNs, List<XAttribute> attributes, System.Collections.IEnumerable obj)
+        {
+            if (obj != null)
+            {
+                RemoveNamespaceAttributesClosure closure = new RemoveNamespaceAttributesClosure(inScopePrefixes, inScopeNs, attributes);
+                IEnumerable<XElement> elems = obj as IEnumerable<XElement>;
+                if (elems != null)
+                {
+                    return elems.Select(closure.ProcessXElement);
+                }
+                return obj.Cast<object>().Select(closure.ProcessObject);
+            }
+            return obj;
         }
 
         [EditorBrowsable(EditorBrowsableState.Never), DebuggerNonUserCode]
