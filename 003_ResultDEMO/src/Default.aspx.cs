@@ -111,8 +111,7 @@ namespace ResultDEMO
 		protected void Page_Load(object sender, System.EventArgs e)
 		{
 			int Res;
-			string transid = "";
-			Res = 0;
+			string transid;
 			string TransResult = "";
 			string sTermID = "0999999";
 			string sSiteID = "0999999";
@@ -129,7 +128,7 @@ namespace ResultDEMO
 				lblTransResult.Text = "";
 				// A missing TransID parameter gives null and goes straight to the error branch
 				// without calling the service.
-				if(!Microsoft.VisualBasic.Information.IsNothing(transid))
+				if(transid != null)
 				{
 					// TransResult is filled through ref; a return code of zero means success and
 					// any other value is shown as an error.
